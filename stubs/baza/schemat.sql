@@ -1,0 +1,57 @@
+-- Stand-in for the ERP's company database (an SQL Server, not to be had): schemas CDN and dbo on PostgreSQL,
+-- with the tables and columns the program's SQL names and a small sample company.
+-- Text is citext: it compares case-insensitively, LIKE included, as the ERP's collation does.
+CREATE EXTENSION IF NOT EXISTS citext;
+CREATE SCHEMA cdn;
+CREATE SCHEMA dbo;
+
+-- T-SQL's string '+', ISNULL and GETDATE()
+CREATE FUNCTION dbo.tekst_plus(text, text) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT $1 || $2';
+CREATE OPERATOR + (LEFTARG = text, RIGHTARG = text, FUNCTION = dbo.tekst_plus);
+CREATE FUNCTION isnull(anycompatible, anycompatible) RETURNS anycompatible LANGUAGE sql IMMUTABLE AS 'SELECT COALESCE($1, $2)';
+CREATE FUNCTION getdate() RETURNS timestamp LANGUAGE sql STABLE AS 'SELECT localtimestamp';
+
+CREATE TABLE cdn.Magazyny (Mag_MagId int PRIMARY KEY, Mag_Symbol citext NOT NULL, Mag_Nazwa citext NOT NULL DEFAULT '',
+  Mag_Typ smallint NOT NULL DEFAULT 1, Mag_NieAktywny smallint NOT NULL DEFAULT 0);
+CREATE TABLE cdn.Towary (Twr_TwrId int PRIMARY KEY, Twr_Kod citext NOT NULL, Twr_EAN citext NOT NULL DEFAULT '', Twr_Nazwa citext NOT NULL DEFAULT '',
+  Twr_Typ smallint NOT NULL, Twr_Produkt smallint NOT NULL DEFAULT 0, Twr_NieAktywny smallint NOT NULL DEFAULT 0,
+  Twr_JM citext NOT NULL, Twr_TwCNumer int NOT NULL DEFAULT 1);
+CREATE TABLE cdn.TwrCeny (TwC_TwCID serial PRIMARY KEY, TwC_TwrID int NOT NULL REFERENCES cdn.Towary, TwC_TwCNumer int NOT NULL,
+  TwC_Wartosc numeric(15,2) NOT NULL, TwC_Waluta citext NOT NULL DEFAULT 'PLN');
+CREATE TABLE cdn.TwrJMZ (TwJZ_TwJZId serial PRIMARY KEY, TwJZ_TwrID int NOT NULL REFERENCES cdn.Towary, TwJZ_JM citext NOT NULL,
+  TwJZ_JMPrzelicznikL numeric(15,4) NOT NULL, TwJZ_JMPrzelicznikM numeric(15,4) NOT NULL);
+CREATE TABLE cdn.ProdReceptury (PdR_PdRId int PRIMARY KEY, PdR_TwrId int NOT NULL REFERENCES cdn.Towary, PdR_Kod citext NOT NULL,
+  PdR_Nazwa citext NOT NULL DEFAULT '', PdR_JM citext NOT NULL, PdR_Ilosc numeric(15,4) NOT NULL DEFAULT 1, PdR_Domyslna smallint NOT NULL DEFAULT 0);
+CREATE TABLE cdn.ProdSkladniki (PdS_PdSId serial PRIMARY KEY, PdS_PdRId int NOT NULL REFERENCES cdn.ProdReceptury,
+  PdS_TwrId int NOT NULL REFERENCES cdn.Towary, PdS_MagId int NOT NULL REFERENCES cdn.Magazyny, PdS_ProdId int REFERENCES cdn.Towary,
+  PdS_Ilosc numeric(15,4) NOT NULL, PdS_Jm citext NOT NULL, PdS_IloscJM numeric(15,4) NOT NULL,
+  PdS_JMPrzelicznikL numeric(15,4) NOT NULL DEFAULT 1, PdS_JMPrzelicznikM numeric(15,4) NOT NULL DEFAULT 1);
+
+INSERT INTO cdn.Magazyny VALUES (1, 'MAG', 'Magazyn główny', 1, 0), (2, 'MAG2', 'Magazyn surowców', 1, 0), (3, 'STARY', 'Magazyn zamknięty', 1, 1);
+INSERT INTO cdn.Towary VALUES
+  (1, 'KURA_PIECZONA', '5900000000011', 'Kura pieczona', 0, 1, 0, 'szt', 1),
+  (2, 'KURA_ROSOL', '5900000000028', 'Rosół z kury', 0, 1, 0, 'szt', 1),
+  (3, 'SALATKA', '5900000000035', 'Sałatka warzywna', 0, 1, 0, 'szt', 1),
+  (11, 'KURCZAK', '5900000000110', 'Kurczak tuszka', 1, 0, 0, 'kg', 1),
+  (12, 'PRZYPRAWA', '5900000000127', 'Przyprawa do drobiu', 1, 0, 0, 'szt', 1),
+  (13, 'WARZYWA', '5900000000134', 'Włoszczyzna', 1, 0, 0, 'kg', 1),
+  (14, 'PIECZENIE', '', 'Usługa pieczenia', 0, 0, 0, 'godz', 1),
+  (21, 'KURA_W', '5900000000219', 'Kura pieczona (wyrób)', 1, 0, 0, 'szt', 2),
+  (22, 'ROSOL_W', '5900000000226', 'Rosół (wyrób)', 1, 0, 0, 'l', 2),
+  (23, 'SALATKA_W', '5900000000233', 'Sałatka (wyrób)', 1, 0, 0, 'szt', 2),
+  (24, 'STARY_T', '5900000000240', 'Towar nieaktywny', 1, 0, 1, 'szt', 1);
+INSERT INTO cdn.TwrCeny (TwC_TwrID, TwC_TwCNumer, TwC_Wartosc)
+  SELECT Twr_TwrId, 1, 10 + Twr_TwrId FROM cdn.Towary UNION ALL SELECT Twr_TwrId, 2, 20 + Twr_TwrId FROM cdn.Towary;
+UPDATE cdn.TwrCeny SET TwC_Wartosc = 2.35 WHERE TwC_TwrID = 12 AND TwC_TwCNumer = 1;
+INSERT INTO cdn.TwrJMZ (TwJZ_TwrID, TwJZ_JM, TwJZ_JMPrzelicznikL, TwJZ_JMPrzelicznikM) VALUES (12, 'opak', 10, 1);
+INSERT INTO cdn.ProdReceptury VALUES
+  (1, 1, 'SUROWCE', 'Surowce kury pieczonej', 'szt', 1, 1), (2, 1, 'WYROBY', 'Wyroby kury pieczonej', 'szt', 1, 0),
+  (3, 2, 'SUROWCE', 'Surowce rosołu', 'szt', 1, 1), (4, 2, 'WYROBY', 'Wyroby rosołu', 'szt', 1, 0),
+  (5, 3, 'SUROWCE', 'Surowce sałatki', 'szt', 1, 1), (6, 3, 'WYROBY', 'Wyroby sałatki', 'szt', 1, 0);
+INSERT INTO cdn.ProdSkladniki (PdS_PdRId, PdS_TwrId, PdS_MagId, PdS_ProdId, PdS_Ilosc, PdS_Jm, PdS_IloscJM, PdS_JMPrzelicznikL, PdS_JMPrzelicznikM) VALUES
+  (1, 11, 1, 21, 1.5, 'kg', 1.5, 1, 1), (1, 12, 2, 21, 2, 'opak', 0.2, 10, 1), (1, 14, 1, 21, 1, 'godz', 1, 1, 1),
+  (2, 21, 1, NULL, 1, 'szt', 1, 1, 1),
+  (3, 11, 1, 22, 0.5, 'kg', 0.5, 1, 1), (3, 13, 1, 22, 0.3, 'kg', 0.3, 1, 1),
+  (4, 22, 2, NULL, 2, 'l', 2, 1, 1),
+  (5, 13, 1, 23, 0.4, 'kg', 0.4, 1, 1),
+  (6, 23, 1, NULL, 1, 'szt', 1, 1, 1);

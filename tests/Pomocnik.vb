@@ -1,0 +1,53 @@
+' Helpers of the tests: the main window as the program opens it, on a fresh registry (the test command gives it its own HOME), and a user's answer to a modal window.
+Imports Microsoft.Win32
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Module Pomocnik
+
+    Function Otworz_Form1() As Form1
+        Registry.CurrentUser.DeleteSubKeyTree("Software\JK", False)
+        Dim Okno As New Form1
+        Okno.Show()
+        Application.DoEvents()
+        Return Okno
+    End Function
+
+    ''' <summary>Selects the composite service whose row shows the code, as a click on it does.</summary>
+    Sub Wybierz_UZ(ByVal Okno As Form1, ByVal Kod As String)
+        For Each Wiersz As DataGridViewRow In Okno.DGV_UZ.Rows
+            If Wiersz.Cells(0).Value.ToString.Contains(Kod) Then Okno.DGV_UZ.CurrentCell = Wiersz.Cells(0)
+        Next
+    End Sub
+
+    ''' <summary>Runs the action; the modal window it opens is answered by a click on the button with the text.</summary>
+    Sub Odpowiedz(ByVal Przycisk As String, ByVal Akcja As Action)
+        Dim Zegar As New Timer With {.Interval = 100}
+        AddHandler Zegar.Tick, Sub()
+                                   For Each Okno As Form In Application.OpenForms
+                                       For Each B As Button In Przyciski(Okno)
+                                           If B.Text = Przycisk AndAlso Okno.Modal Then Zegar.Stop() : B.PerformClick() : Exit Sub
+                                       Next
+                                   Next
+                               End Sub
+        Zegar.Start()
+        Akcja()
+        Zegar.Dispose()
+    End Sub
+
+    Function Przyciski(ByVal Rodzic As Control) As List(Of Button)
+        Przyciski = New List(Of Button)
+        For Each C As Control In Rodzic.Controls
+            If TypeOf C Is Button Then Przyciski.Add(C)
+            Przyciski.AddRange(Przyciski(C))
+        Next
+    End Function
+
+    Function Kolumna(ByVal Siatka As DataGridView, ByVal Nazwa As String) As List(Of Object)
+        Kolumna = New List(Of Object)
+        For Each Wiersz As DataGridViewRow In Siatka.Rows
+            Kolumna.Add(Wiersz.Cells(Nazwa).Value)
+        Next
+    End Function
+
+End Module
