@@ -36,7 +36,9 @@ Partial Public Class Form1
                 ' Apostrophes are doubled so the text stays inside the quoted literal of the
                 ' DataTable.Select expression.
                 Dim sTR_Filtr As String = TextBox_Wyroby_Filtruj.Text.Trim.Replace("'", "''")
-                TMP_DGV_Wyroby = CType(DGV_Wyroby.DataSource, Data.DataTable).Select(" Receptura like  '%" & sTR_Filtr & "%' or Twr_Kod like '%" & sTR_Filtr & "%' or Twr_EAN like '%" & sTR_Filtr & "%' or Twr_Nazwa like '%" & sTR_Filtr & "%' or Mag_Symbol like '%" & sTR_Filtr & "%' ").CopyToDataTable
+                ' CopyToDataTable throws when given no rows, so an empty match gives an empty clone.
+                Dim TMP_Znalezione As Data.DataRow() = CType(DGV_Wyroby.DataSource, Data.DataTable).Select(" Receptura like  '%" & sTR_Filtr & "%' or Twr_Kod like '%" & sTR_Filtr & "%' or Twr_EAN like '%" & sTR_Filtr & "%' or Twr_Nazwa like '%" & sTR_Filtr & "%' or Mag_Symbol like '%" & sTR_Filtr & "%' ")
+                TMP_DGV_Wyroby = If(TMP_Znalezione.Length > 0, TMP_Znalezione.CopyToDataTable, CType(DGV_Wyroby.DataSource, Data.DataTable).Clone)
             End If
 
             DGV_Wyroby.DataSource = TMP_DGV_Wyroby
@@ -179,6 +181,7 @@ Partial Public Class Form1
             End If
             If RadioButton_UZ_BrakProduktuNaDzien.Checked Then
             End If
+            DGV_UZ.AutoResizeRows()
             DGV_UZ.ClearSelection()
             ' Nothing is selected after a reload, so both add buttons start disabled.
             Button_Dodaj_Surowiec.Enabled = False

@@ -290,9 +290,13 @@ Partial Public Class Form1
     ''' dialog for cell values it cannot display.
     ''' </summary>
     Private Sub DGV_Surowce_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DGV_Surowce.DataError
+        ' Mono's grid cannot parse an entry that is empty (or not a number): it ends the edit as no value (DBNull).
+        If e.Context = DataGridViewDataErrorContexts.Commit Then DGV_Surowce.CurrentCell.Value = DBNull.Value : DGV_Surowce.CancelEdit() : DGV_Surowce_CellEndEdit(sender, New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
     End Sub
 
     Private Sub DGV_Wyroby_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DGV_Wyroby.DataError
+        ' Mono's grid cannot parse an entry that is empty (or not a number): it ends the edit as no value (DBNull).
+        If e.Context = DataGridViewDataErrorContexts.Commit Then DGV_Wyroby.CurrentCell.Value = DBNull.Value : DGV_Wyroby.CancelEdit() : DGV_wyroby_CellEndEdit(sender, New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
     End Sub
 
     Private Sub Button_Filtruj_Wyroby_Click(sender As Object, e As EventArgs) Handles Button_Filtruj_Wyroby.Click

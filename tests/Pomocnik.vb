@@ -43,6 +43,18 @@ Module Pomocnik
         Next
     End Function
 
+    ''' <summary>Types the text into the cell of the row whose code is Kod, as a user does, and leaves the cell.</summary>
+    Sub Wpisz(ByVal Siatka As DataGridView, ByVal Kod As String, ByVal Nazwa As String, ByVal Tekst As String)
+        Siatka.CurrentCell = Wiersz(Siatka, Kod).Cells(Nazwa)
+        Siatka.BeginEdit(True)
+        Siatka.EditingControl.Text = Tekst
+        Siatka.EndEdit()
+    End Sub
+
+    Function Wiersz(ByVal Siatka As DataGridView, ByVal Kod As String) As DataGridViewRow
+        Return Siatka.Rows.Cast(Of DataGridViewRow).Single(Function(W) W.Cells(Siatka.Name & "_Kod").Value = Kod)
+    End Function
+
     Function Kolumna(ByVal Siatka As DataGridView, ByVal Nazwa As String) As List(Of Object)
         Kolumna = New List(Of Object)
         For Each Wiersz As DataGridViewRow In Siatka.Rows

@@ -10,6 +10,8 @@ Public Class Form_Pusta
     Public _Form_Opcje As New Form_Opcje
 
     Public Sub New()
+        ' Made now: under Mono a binding context made later, by the first bound grid, rebinds and reselects every grid.
+        BindingContext = New BindingContext
         TS_Lewy.Items.AddRange(New ToolStripItem() {TSL_Status, TSP1, TSL_Opcje})
         Controls.Add(TS_Lewy)
     End Sub

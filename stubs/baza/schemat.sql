@@ -39,6 +39,7 @@ INSERT INTO cdn.Towary VALUES
   (21, 'KURA_W', '5900000000219', 'Kura pieczona (wyrób)', 1, 0, 0, 'szt', 2),
   (22, 'ROSOL_W', '5900000000226', 'Rosół (wyrób)', 1, 0, 0, 'l', 2),
   (23, 'SALATKA_W', '5900000000233', 'Sałatka (wyrób)', 1, 0, 0, 'szt', 2),
+  (25, 'BULION_W', '5900000000257', 'Bulion (wyrób)', 1, 0, 0, 'l', 2),
   (24, 'STARY_T', '5900000000240', 'Towar nieaktywny', 1, 0, 1, 'szt', 1);
 INSERT INTO cdn.TwrCeny (TwC_TwrID, TwC_TwCNumer, TwC_Wartosc)
   SELECT Twr_TwrId, 1, 10 + Twr_TwrId FROM cdn.Towary UNION ALL SELECT Twr_TwrId, 2, 20 + Twr_TwrId FROM cdn.Towary;
@@ -52,6 +53,6 @@ INSERT INTO cdn.ProdSkladniki (PdS_PdRId, PdS_TwrId, PdS_MagId, PdS_ProdId, PdS_
   (1, 11, 1, 21, 1.5, 'kg', 1.5, 1, 1), (1, 12, 2, 21, 2, 'opak', 0.2, 10, 1), (1, 14, 1, 21, 1, 'godz', 1, 1, 1),
   (2, 21, 1, NULL, 1, 'szt', 1, 1, 1),
   (3, 11, 1, 22, 0.5, 'kg', 0.5, 1, 1), (3, 13, 1, 22, 0.3, 'kg', 0.3, 1, 1),
-  (4, 22, 2, NULL, 2, 'l', 2, 1, 1),
+  (4, 22, 2, NULL, 2, 'l', 2, 1, 1), (4, 25, 1, NULL, 1, 'l', 1, 1, 1),
   (5, 13, 1, 23, 0.4, 'kg', 0.4, 1, 1),
   (6, 23, 1, NULL, 1, 'szt', 1, 1, 1);
