@@ -22,17 +22,28 @@ Module Pomocnik
 
     ''' <summary>Runs the action; the modal window it opens is answered by a click on the button with the text.</summary>
     Sub Odpowiedz(ByVal Przycisk As String, ByVal Akcja As Action)
+        W_Oknie(Of Form)(Akcja, Sub(Okno) Przyciski(Okno).First(Function(B) B.Text = Przycisk).PerformClick())
+    End Sub
+
+    ''' <summary>Runs Otworz; the user's Dzialanie is done in the modal window of type T that it opens, which is closed then.</summary>
+    Sub W_Oknie(Of T As Form)(ByVal Otworz As Action, ByVal Dzialanie As Action(Of T))
+        Dim Blad As Exception = Nothing
         Dim Zegar As New Timer With {.Interval = 100}
         AddHandler Zegar.Tick, Sub()
-                                   For Each Okno As Form In Application.OpenForms
-                                       For Each B As Button In Przyciski(Okno)
-                                           If B.Text = Przycisk AndAlso Okno.Modal Then Zegar.Stop() : B.PerformClick() : Exit Sub
-                                       Next
-                                   Next
+                                   Dim Okno As T = Application.OpenForms.OfType(Of T).LastOrDefault(Function(O) O.Modal AndAlso O.Visible)
+                                   If Okno Is Nothing Then Exit Sub
+                                   Zegar.Stop()
+                                   Try
+                                       Dzialanie(Okno)
+                                   Catch ex As Exception
+                                       Blad = ex
+                                   End Try
+                                   If Okno.Visible Then Okno.Close()
                                End Sub
         Zegar.Start()
-        Akcja()
+        Otworz()
         Zegar.Dispose()
+        If Blad IsNot Nothing Then Throw New Exception("W oknie: " & Blad.Message, Blad)
     End Sub
 
     Function Przyciski(ByVal Rodzic As Control) As List(Of Button)

@@ -56,3 +56,14 @@ INSERT INTO cdn.ProdSkladniki (PdS_PdRId, PdS_TwrId, PdS_MagId, PdS_ProdId, PdS_
   (4, 22, 2, NULL, 2, 'l', 2, 1, 1), (4, 25, 1, NULL, 1, 'l', 1, 1, 1),
   (5, 13, 1, 23, 0.4, 'kg', 0.4, 1, 1),
   (6, 23, 1, NULL, 1, 'szt', 1, 1, 1);
+
+-- Stock: the stock movements of an item in a warehouse; what is available on a date is their sum up to it, and
+-- the shortage (TwI_Braki) is what of that lies below zero. The maker installs the two functions in the database.
+CREATE TABLE cdn.TwrIlosci (TwI_TwIId serial PRIMARY KEY, TwI_TwrId int NOT NULL REFERENCES cdn.Towary,
+  TwI_MagId int NOT NULL REFERENCES cdn.Magazyny, TwI_Data date NOT NULL, TwI_Ilosc numeric(15,4) NOT NULL);
+CREATE FUNCTION dbo.JK_Dostepne_MAG_TWR(timestamp, int, int) RETURNS TABLE (TwI_Dostepne numeric, TwI_Braki numeric) LANGUAGE sql STABLE AS
+  'SELECT s, CASE WHEN s < 0 THEN -s ELSE 0 END FROM (SELECT COALESCE(SUM(TwI_Ilosc), 0) AS s FROM cdn.TwrIlosci WHERE TwI_Data <= $1 AND TwI_MagId = $2 AND TwI_TwrId = $3) AS x';
+CREATE FUNCTION dbo.JK_Dostepne_TWR(timestamp, int) RETURNS TABLE (TwI_Dostepne numeric) LANGUAGE sql STABLE AS
+  'SELECT COALESCE(SUM(TwI_Ilosc), 0) FROM cdn.TwrIlosci WHERE TwI_Data <= $1 AND TwI_TwrId = $2';
+INSERT INTO cdn.TwrIlosci (TwI_TwrId, TwI_MagId, TwI_Data, TwI_Ilosc) VALUES
+  (11, 1, '2026-01-05', 25), (11, 1, '2026-02-10', -5), (13, 1, '2026-01-05', 5), (12, 2, '2026-01-05', 50), (22, 2, '2026-01-05', 4), (22, 2, '2026-03-01', -4);
