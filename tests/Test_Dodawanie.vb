@@ -35,7 +35,7 @@ Public Class Test_Dodawanie
                     Assert.Equal({"PRZYPRAWA"}, Kody(D.DGV_Surowce))
                     D.Button_Zamknuj.PerformClick()
                 End Sub)
-            Assert.Equal(3, Okno.DGV_Surowce.Rows.Count)
+            Assert.Equal(4, Okno.DGV_Surowce.Rows.Count)
         End Using
     End Sub
 

@@ -7,7 +7,7 @@ Public Class Test_Okno_Glowne
             Assert.Equal(2, Okno.DGV_UZ.Rows.Count)
             Assert.Equal("[KURA_PIECZONA] [5900000000011] " & vbCrLf & "Kura pieczona", Okno.DGV_UZ.Rows(0).Cells(0).Value)
             Assert.Contains("[KURA_ROSOL]", Okno.DGV_UZ.Rows(1).Cells(0).Value.ToString)
-            Assert.Equal(3, CType(Okno.DGV_UZ.Rows(0).Tag(0), DataRow()).Length)
+            Assert.Equal(4, CType(Okno.DGV_UZ.Rows(0).Tag(0), DataRow()).Length)
             Assert.Equal(1, CType(Okno.DGV_UZ.Rows(0).Tag(1), DataRow()).Length)
             Dim Stempel As String = JK_Bibliotekax_4.Rejestr_Odczytaj("Parametry2")
             Assert.False(String.IsNullOrEmpty(Stempel))
@@ -23,7 +23,7 @@ Public Class Test_Okno_Glowne
             For Each Wiersz As DataGridViewRow In Okno.DGV_Surowce.Rows
                 Wartosci.Add(Wiersz.Cells("DGV_Surowce_Kod").Value, Wiersz.Cells("DGV_Surowce_Wartosc").Value)
             Next
-            Assert.Equal(New Dictionary(Of String, Decimal) From {{"KURCZAK", 31.5D}, {"PRZYPRAWA", 4.7D}, {"PIECZENIE", 24D}}, Wartosci)
+            Assert.Equal(New Dictionary(Of String, Decimal) From {{"KURCZAK", 31.5D}, {"PRZYPRAWA", 4.7D}, {"PIECZENIE", 24D}, {"WARZYWA", 4.6D}}, Wartosci)
             Assert.Equal({"KURA_W"}, Kolumna(Okno.DGV_Wyroby, "DGV_Wyroby_Kod").Select(Function(x) x.ToString))
             Assert.Equal(41D, CDec(Okno.DGV_Wyroby.Rows(0).Cells("DGV_Wyroby_Wartosc").Value))
             Assert.Equal(1D, Okno.NumericUpDown_Wielokrotnosc.Value)

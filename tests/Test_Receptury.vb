@@ -26,7 +26,7 @@ Public Class Test_Receptury
             Wybierz_UZ(Okno, "KURA_PIECZONA")
             Okno.TextBox_Surowce_Filtruj.Text = "mag2"
             Okno.Button_Filtruj_Surowce.PerformClick()
-            Assert.Equal({"PRZYPRAWA"}, Kody(Okno.DGV_Surowce))
+            Assert.Equal({"PRZYPRAWA", "WARZYWA"}, Kody(Okno.DGV_Surowce))
             Okno.TextBox_Surowce_Filtruj.Text = "nie ma"
             Okno.Button_Filtruj_Surowce.PerformClick()
             Assert.Equal(0, Okno.DGV_Surowce.Rows.Count)
@@ -115,8 +115,8 @@ Public Class Test_Receptury
             Wybierz_UZ(Okno, "KURA_PIECZONA")
             Wpisz(Okno.DGV_Surowce, "KURCZAK", "DGV_Surowce_CenaZreki", "10")
             Okno.DGV_Surowce.Sort(Okno.DGV_Surowce.Columns("DGV_Surowce_Kod"), ComponentModel.ListSortDirection.Descending)
-            Assert.Equal("PRZYPRAWA", Okno.DGV_Surowce.Rows(0).Cells("DGV_Surowce_Kod").Value)
-            Assert.Equal({15D, 24D, 4.7D}, {"KURCZAK", "PIECZENIE", "PRZYPRAWA"}.Select(Function(K) CDec(Komorka(Okno.DGV_Surowce, K, "Wartosc").Value)))
+            Assert.Equal("WARZYWA", Okno.DGV_Surowce.Rows(0).Cells("DGV_Surowce_Kod").Value)
+            Assert.Equal({15D, 24D, 4.7D, 4.6D}, {"KURCZAK", "PIECZENIE", "PRZYPRAWA", "WARZYWA"}.Select(Function(K) CDec(Komorka(Okno.DGV_Surowce, K, "Wartosc").Value)))
             Okno.DGV_Wyroby.Sort(Okno.DGV_Wyroby.Columns("DGV_Wyroby_Kod"), ComponentModel.ListSortDirection.Descending)
             Assert.Equal(41D, CDec(Komorka(Okno.DGV_Wyroby, "KURA_W", "Wartosc").Value))
         End Using

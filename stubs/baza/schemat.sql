@@ -50,7 +50,7 @@ INSERT INTO cdn.ProdReceptury VALUES
   (3, 2, 'SUROWCE', 'Surowce rosołu', 'szt', 1, 1), (4, 2, 'WYROBY', 'Wyroby rosołu', 'szt', 1, 0),
   (5, 3, 'SUROWCE', 'Surowce sałatki', 'szt', 1, 1), (6, 3, 'WYROBY', 'Wyroby sałatki', 'szt', 1, 0);
 INSERT INTO cdn.ProdSkladniki (PdS_PdRId, PdS_TwrId, PdS_MagId, PdS_ProdId, PdS_Ilosc, PdS_Jm, PdS_IloscJM, PdS_JMPrzelicznikL, PdS_JMPrzelicznikM) VALUES
-  (1, 11, 1, 21, 1.5, 'kg', 1.5, 1, 1), (1, 12, 2, 21, 2, 'opak', 0.2, 10, 1), (1, 14, 1, 21, 1, 'godz', 1, 1, 1),
+  (1, 11, 1, 21, 1.5, 'kg', 1.5, 1, 1), (1, 12, 2, 21, 2, 'opak', 0.2, 10, 1), (1, 14, 1, 21, 1, 'godz', 1, 1, 1), (1, 13, 2, 21, 0.2, 'kg', 0.2, 1, 1),
   (2, 21, 1, NULL, 1, 'szt', 1, 1, 1),
   (3, 11, 1, 22, 0.5, 'kg', 0.5, 1, 1), (3, 13, 1, 22, 0.3, 'kg', 0.3, 1, 1),
   (4, 22, 2, NULL, 2, 'l', 2, 1, 1), (4, 25, 1, NULL, 1, 'l', 1, 1, 1),
@@ -67,3 +67,16 @@ CREATE FUNCTION dbo.JK_Dostepne_TWR(timestamp, int) RETURNS TABLE (TwI_Dostepne 
   'SELECT COALESCE(SUM(TwI_Ilosc), 0) FROM cdn.TwrIlosci WHERE TwI_Data <= $1 AND TwI_TwrId = $2';
 INSERT INTO cdn.TwrIlosci (TwI_TwrId, TwI_MagId, TwI_Data, TwI_Ilosc) VALUES
   (11, 1, '2026-01-05', 25), (11, 1, '2026-02-10', -5), (13, 1, '2026-01-05', 5), (12, 2, '2026-01-05', 50), (22, 2, '2026-01-05', 4), (22, 2, '2026-03-01', -4);
+
+-- What the ERP's COM API (stand-in in stubs/JK_Bibliotekax_4/ERP_COM.vb) reads and writes: document definitions,
+-- contractors, and the documents it saves with their positions and relations.
+CREATE TABLE cdn.DokDefinicje (DDf_DDfID int PRIMARY KEY, DDf_Symbol citext NOT NULL, DDf_Nazwa citext NOT NULL DEFAULT '');
+CREATE TABLE cdn.Kontrahenci (Knt_KntId int PRIMARY KEY, Knt_Kod citext NOT NULL, Knt_Nazwa1 citext NOT NULL DEFAULT '');
+CREATE TABLE cdn.TraNag (TrN_TrNID serial PRIMARY KEY, TrN_TypDokumentu int NOT NULL, TrN_Rodzaj int NOT NULL, TrN_Symbol citext NOT NULL,
+  TrN_NumerPelny citext NOT NULL, TrN_DataDok date NOT NULL, TrN_DataWys date NOT NULL, TrN_MagZrdId int REFERENCES cdn.Magazyny,
+  TrN_PodID int REFERENCES cdn.Kontrahenci, TrN_Bufor smallint NOT NULL, TrN_Uwagi citext NOT NULL DEFAULT '');
+CREATE TABLE cdn.TraElem (TrE_TrEID serial PRIMARY KEY, TrE_TrNId int NOT NULL REFERENCES cdn.TraNag, TrE_TwrId int NOT NULL REFERENCES cdn.Towary,
+  TrE_JM citext NOT NULL, TrE_Ilosc numeric(15,4) NOT NULL, TrE_Cena numeric(15,2) NOT NULL, TrE_Opis citext NOT NULL DEFAULT '');
+CREATE TABLE cdn.TraNagRelacje (TrR_TrRID serial PRIMARY KEY, TrR_TrNId int NOT NULL REFERENCES cdn.TraNag, TrR_RelTrNId int NOT NULL REFERENCES cdn.TraNag);
+INSERT INTO cdn.DokDefinicje VALUES (1, 'RW', 'Rozchód wewnętrzny'), (2, 'PW', 'Przyjęcie wewnętrzne');
+INSERT INTO cdn.Kontrahenci VALUES (1, '!NIEOKREŚLONY!', 'Kontrahent nieokreślony');
