@@ -15,6 +15,23 @@ Public Class Test_Okno_Glowne
         End Using
     End Sub
 
+    ' The program as started: with no database it says why (a window "Blad", answered with Enter) and ends.
+    <Fact>
+    Sub J1_Bez_bazy_program_mowi_dlaczego_i_konczy_sie()
+        Dim Start As New ProcessStartInfo("mono", """" & New Uri(GetType(Form1).Assembly.CodeBase).LocalPath & """") With {.UseShellExecute = False}
+        Start.EnvironmentVariables("JK_BAZA") = "Host=localhost;Port=1;Database=jk_opt;Username=jk_opt;Password=jk_opt"
+        Using Program As Process = Process.Start(Start)
+            Try
+                Dim Uzytkownik As Process = Process.Start(New ProcessStartInfo("xdotool", "search --sync --limit 1 --name ^Blad$ windowfocus --sync key Return") With {.UseShellExecute = False})
+                Assert.True(Uzytkownik.WaitForExit(30000) AndAlso Uzytkownik.ExitCode = 0)
+                Assert.True(Program.WaitForExit(30000))
+                Assert.Equal(0, Program.ExitCode)
+            Finally
+                If Not Program.HasExited Then Program.Kill()
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Sub J2_Wybor_UZ_pokazuje_surowce_i_wyroby_z_wartosciami()
         Using Okno As Form1 = Otworz_Form1()
