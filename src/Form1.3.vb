@@ -181,6 +181,7 @@ Partial Public Class Form1
             End If
             If RadioButton_UZ_BrakProduktuNaDzien.Checked Then
             End If
+            ' Mono sizes no row by AutoSizeRowsMode: without this the first row shows blank.
             DGV_UZ.AutoResizeRows()
             DGV_UZ.ClearSelection()
             ' Nothing is selected after a reload, so both add buttons start disabled.
