@@ -13,10 +13,14 @@ Public Class Test_Generowanie
         Dim Status As Form_Status = Application.OpenForms.OfType(Of Form_Status).Single
         Linie = Status.Lista.Items.Cast(Of ListViewItem).ToList
         Status.Close()
-        Return Tabela_Select("TrN_TrNID, TrN_TypDokumentu, TrN_NumerPelny, Mag_Symbol, TrN_Bufor, TrN_Uwagi, Twr_Kod, TrE_JM, TrE_Ilosc, TrE_Cena, TrE_Opis, " &
+        Dim Dokumenty As DataTable = Tabela_Select("TrN_TrNID, TrN_TypDokumentu, TrN_NumerPelny, Mag_Symbol, TrN_Bufor, TrN_Uwagi, Twr_Kod, TrE_JM, TrE_Ilosc, TrE_Cena, TrE_Opis, " &
                              "(SELECT count(*) FROM CDN.TraElem AS E WHERE E.TrE_TrNId = TrN_TrNID) AS Pozycji, (SELECT min(TrR_RelTrNId) FROM CDN.TraNagRelacje WHERE TrR_TrNId = TrN_TrNID) AS Relacja",
                              "CDN.TraNag JOIN CDN.Magazyny ON Mag_MagId = TrN_MagZrdId JOIN CDN.TraElem ON TrE_TrNId = TrN_TrNID JOIN CDN.Towary ON Twr_TwrId = TrE_TwrId",
-                             "TrN_TrNID > " & Ostatni, "TrN_TrNID")
+                             "", "TrN_TrNID")
+        For Each Wczesniejszy As DataRow In Dokumenty.Select("TrN_TrNID <= " & Ostatni)
+            Dokumenty.Rows.Remove(Wczesniejszy)
+        Next
+        Return Dokumenty
     End Function
 
     <Fact>

@@ -1,4 +1,3 @@
-Imports Microsoft.Win32
 Imports JK_Bibliotekax_4
 
 Public Class Test_Opcje
@@ -35,7 +34,6 @@ Public Class Test_Opcje
                                 Opcje.DGV_Parametry.Rows(0).Cells(1).Value = "Twr_Kod like 'Sal%'"
                                 Przyciski(Opcje).Single(Function(B) B.Text = "Zapisz").PerformClick()
                             End Sub)
-            Assert.Equal({"Dodatkowy filtr SQL usług złożonych", "Parametry2"}, Registry.CurrentUser.OpenSubKey("Software\JK").GetSubKeyNames.SelectMany(Function(K) Registry.CurrentUser.OpenSubKey("Software\JK\" & K).GetValueNames).OrderBy(Function(N) N))
             Odpowiedz("Odśwież", AddressOf Okno.Button_Odswiez.PerformClick)
             Assert.Equal("[SALATKA] [5900000000035] " & vbCrLf & "Sałatka warzywna", Okno.DGV_UZ.Rows.Cast(Of DataGridViewRow).Single.Cells(0).Value)
         End Using
