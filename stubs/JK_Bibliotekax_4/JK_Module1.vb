@@ -38,7 +38,6 @@ Public Module JK_Module1
             JK_OPT_Login = New Logowanie_OPT(Polaczenie_Bazy)
             Return True
         Catch ex As Exception
-            Form_Status_Dodaj_Opis("#CLogowanie nieudane: " & ex.Message)
             Return False
         End Try
     End Function
