@@ -178,7 +178,7 @@ Partial Public Class Form1
             End If
 
             If TextBox_Surowce_Filtruj.Text.Trim <> "" Then
-                Dim dt3 As DataTable = DGV_Surowce.DataSource
+                Dim dt3 As DataTable = DT2
                 ' Apostrophes are doubled so the text stays a literal inside the DataTable.Select
                 ' expression.
                 Dim Elem As String = TextBox_Surowce_Filtruj.Text.Trim.Replace("'", "''")

@@ -37,8 +37,8 @@ Partial Public Class Form1
                 ' DataTable.Select expression.
                 Dim sTR_Filtr As String = TextBox_Wyroby_Filtruj.Text.Trim.Replace("'", "''")
                 ' CopyToDataTable throws when given no rows, so an empty match gives an empty clone.
-                Dim TMP_Znalezione As Data.DataRow() = CType(DGV_Wyroby.DataSource, Data.DataTable).Select(" Receptura like  '%" & sTR_Filtr & "%' or Twr_Kod like '%" & sTR_Filtr & "%' or Twr_EAN like '%" & sTR_Filtr & "%' or Twr_Nazwa like '%" & sTR_Filtr & "%' or Mag_Symbol like '%" & sTR_Filtr & "%' ")
-                TMP_DGV_Wyroby = If(TMP_Znalezione.Length > 0, TMP_Znalezione.CopyToDataTable, CType(DGV_Wyroby.DataSource, Data.DataTable).Clone)
+                Dim TMP_Znalezione As Data.DataRow() = TMP_DGV_Wyroby.Select(" Receptura like  '%" & sTR_Filtr & "%' or Twr_Kod like '%" & sTR_Filtr & "%' or Twr_EAN like '%" & sTR_Filtr & "%' or Twr_Nazwa like '%" & sTR_Filtr & "%' or Mag_Symbol like '%" & sTR_Filtr & "%' ")
+                TMP_DGV_Wyroby = If(TMP_Znalezione.Length > 0, TMP_Znalezione.CopyToDataTable, TMP_DGV_Wyroby.Clone)
             End If
 
             DGV_Wyroby.DataSource = TMP_DGV_Wyroby
@@ -134,8 +134,9 @@ Partial Public Class Form1
 
                 Dim TMP_V_RowsB As Data.DataTable = Tabela_Select("PdR_PdRId, PdR_TwrId, '[' + PdR_Kod +'] '+ PdR_Nazwa as Nazwa, PdR_Domyslna, PdR_Kod", "CDN.ProdReceptury", "PdR_TwrId = " & V_Row_A("Twr_TwrId"), "PdR_TwrId, PdR_Kod", False, 0)
                 Dim PierwszyPDR As Boolean = True
-                Dim TMP_V_RowsC As DataTable = Nothing
-                Dim TMP_V_RowsD As DataTable = Nothing
+                ' Empty until a SUROWCE or WYROBY recipe is read, so a missing recipe gives no rows.
+                Dim TMP_V_RowsC As DataTable = New DataTable
+                Dim TMP_V_RowsD As DataTable = New DataTable
                 For Each V_Row_B As Data.DataRow In TMP_V_RowsB.Rows
                     ' Only recipes coded SUROWCE and WYROBY are used and others are ignored. A
                     ' later recipe with the same code replaces the earlier one's rows.
@@ -191,6 +192,8 @@ Partial Public Class Form1
             Wczytywanie_Danych = False
         Catch ex As Exception
             JK_Komunikat(_Tlo.Blad, _Ikona.Blad, "", "Błąd: " & ex.Message, "", _Button_Ikona.Brak, "", _Button_Ikona.OK, True, -1, DialogResult.OK)
+            TSP1.Visible = False
+            Wczytywanie_Danych = False
         End Try
     End Sub
 #End Region
@@ -262,10 +265,10 @@ Partial Public Class Form1
         End Try
         CDR.Cells("DGV_Surowce_Wartosc").Value = Math.Round(IIf(CDR.Cells("DGV_Surowce_CenaZreki").Value > 0, CDR.Cells("DGV_Surowce_CenaZreki").Value, CDR.Cells("DGV_Surowce_Cena").Value) * IIf(CDR.Cells("DGV_Surowce_IloscZreki").Value > 0, CDR.Cells("DGV_Surowce_IloscZreki").Value, CDR.Cells("DGV_Surowce_Ilosc").Value), 2, MidpointRounding.AwayFromZero)
         ' The manual values are written back into the rows held in the product's Tag, so they
-        ' survive reselecting the product. Matching is by PdS_TwrId and stops at the first hit, so
-        ' a second component with the same item id never receives the edit.
+        ' survive reselecting the product. Matching is by the row id (_ROW_ID_), so a second
+        ' component with the same item id receives its own edit.
         For Each Rows_Surowce_CDR As DataRow In Rows_Surowce
-            If Rows_Surowce_CDR.Item("PdS_TwrId") = CDR.Cells("DGV_Surowce_id").Value Then
+            If Rows_Surowce_CDR.Item("_ROW_ID_") = CDR.Cells("DGV_Surowce_ROWid").Value Then
                 Rows_Surowce_CDR.Item("IloscZreki") = CType(CDR.Cells("DGV_Surowce_IloscZreki").Value.ToString.Replace(".", ",").Replace(" ", ""), Double)
                 Rows_Surowce_CDR.Item("CenaZreki") = CType(CDR.Cells("DGV_Surowce_CenaZreki").Value.ToString.Replace(".", ",").Replace(" ", ""), Double)
                 Rows_Surowce_CDR.AcceptChanges()

@@ -70,10 +70,10 @@ Partial Public Class Form1
         ' 50.00. Midpoints round away from zero, so 0.125 becomes 0.13.
         DGVRow.Cells("DGV_Wyroby_Wartosc").Value = Math.Round((IIf(DGVRow.Cells("DGV_Wyroby_CenaZreki").Value > 0, DGVRow.Cells("DGV_Wyroby_CenaZreki").Value, DGVRow.Cells("DGV_Wyroby_Cena").Value) * IIf(DGVRow.Cells("DGV_Wyroby_IloscZreki").Value > 0, DGVRow.Cells("DGV_Wyroby_IloscZreki").Value, DGVRow.Cells("DGV_Wyroby_Ilosc").Value)), 2, MidpointRounding.AwayFromZero)
 
-        ' Only the first item with a matching product id gets both corrections. If no item
-        ' matches, nothing is stored.
+        ' The item with the same row id (_ROW_ID_) gets both corrections. If no item matches,
+        ' nothing is stored.
         For Each rowUZ As DataRow In DdPdRek
-            If rowUZ("PdS_TwrId") = DGVRow.Cells("DGV_Wyroby_id").Value Then
+            If rowUZ("_ROW_ID_") = DGVRow.Cells("DGV_Wyroby_ROWid").Value Then
                 rowUZ("IloscZreki") = CDbl(DGVRow.Cells("DGV_Wyroby_IloscZreki").Value.ToString.Replace(".", ",").Replace(" ", ""))
                 rowUZ("CenaZreki") = CDbl(DGVRow.Cells("DGV_Wyroby_CenaZreki").Value.ToString.Replace(".", ",").Replace(" ", ""))
                 ' AcceptChanges marks the row as unchanged, so these corrections do not show as

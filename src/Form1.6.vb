@@ -61,10 +61,10 @@ Partial Public Class Form1
     Dim x As Form2 = New Form2
     If x.ShowDialog(Me) = DialogResult.OK Then
 
-      ' CopyToDataTable throws on an empty array, so this needs at least one existing row in
-      ' Tag(0). The edit works on this copy, and the copy replaces the array at the end.
+      ' CopyToDataTable throws on an empty array, so an empty Tag(0) starts from the empty
+      ' top(0) table. The edit works on this copy, and the copy replaces the array at the end.
       Dim Rows() As DataRow = DGV_UZ.SelectedRows(0).Tag(0)
-      Dim DT As DataTable = Rows.CopyToDataTable
+      Dim DT As DataTable = If(Rows.Length > 0, Rows.CopyToDataTable, Tabela_Select(" top(0) " & Select_Surowce_Wyroby, From_Surowce, "", "", False, 0))
       Dim R As DataRow
 
       ' Price comes from the price list given by the item's Twr_TwCNumer. The unit filter accepts
@@ -164,7 +164,7 @@ Partial Public Class Form1
 
       ' Same flow as adding a raw material, but on the product rows in Tag(1).
       Dim Rows() As DataRow = DGV_UZ.SelectedRows(0).Tag(1)
-      Dim DT As DataTable = Rows.CopyToDataTable
+      Dim DT As DataTable = If(Rows.Length > 0, Rows.CopyToDataTable, Tabela_Select(" top(0) " & Select_Surowce_Wyroby, From_Surowce, "", "", False, 0))
       Dim R As DataRow
 
       Dim DT_Towar As DataTable = Tabela_Select("Twr_JM, TwC_Wartosc, TwC_Waluta, isnull(TwJZ_JMPrzelicznikL,1) as TwJZ_JMPrzelicznikL, isnull(TwJZ_JMPrzelicznikM,1) as TwJZ_JMPrzelicznikM",

@@ -1,3 +1,5 @@
+Imports JK_Bibliotekax_4
+
 Public Class Test_Dodawanie
 
     Private Shared Function Kody(ByVal Siatka As DataGridView) As String()
@@ -19,11 +21,11 @@ Public Class Test_Dodawanie
                     D.ComboBox_Z_Magazynu.Text = "MAG2"
                     Assert.Equal({"PRZYPRAWA"}, Kody(D.DGV_Surowce))
                     D.RadioButton_Wszystkie.Checked = True
-                    Assert.Equal(11, D.DGV_Surowce.Rows.Count)
+                    Assert.Equal(12, D.DGV_Surowce.Rows.Count)
                     Wybierz(D, "KURCZAK")
                     Assert.Equal(20D, CDec(D.DGV_Surowce.CurrentRow.Cells("DGV_Surowce_Ilosc").Value))
                     D.CheckBox_Towary.Checked = False
-                    Assert.Equal({"KURA_PIECZONA", "KURA_ROSOL", "PIECZENIE", "SALATKA"}, Kody(D.DGV_Surowce))
+                    Assert.Equal({"GULASZ", "KURA_PIECZONA", "KURA_ROSOL", "PIECZENIE", "SALATKA"}, Kody(D.DGV_Surowce))
                     D.CheckBox_Towary.Checked = True
                     D.CheckBox_Uslugi.Checked = False
                     Assert.Equal(7, D.DGV_Surowce.Rows.Count)
@@ -98,6 +100,40 @@ Public Class Test_Dodawanie
             Assert.Equal(45D, CDec(Dodany.Cells("DGV_Wyroby_Wartosc").Value))
             Assert.Equal("MAG", Dodany.Cells("DGV_Wyroby_Magazyn").Value)
             Assert.Equal(Color.LightBlue, Dodany.Cells("DGV_Wyroby_Nazwa").Style.BackColor)
+        End Using
+    End Sub
+
+    ' A UZ with no raw-material recipe loads, and the UZ after it too, with no error window; a raw-materials filter
+    ' used on another UZ leaves its grid empty; a raw material can be added to it.
+    <Fact>
+    Sub J11_UZ_bez_receptury_surowcow()
+        Using Okno As Form1 = Otworz_Form1()
+            Rejestr_Zapisz("Dodatkowy filtr SQL usług złożonych", "Twr_Kod in ('GULASZ', 'KURA_ROSOL')")
+            Dim Bledy As New List(Of String)
+            Using Zegar As New Timer With {.Interval = 100}
+                AddHandler Zegar.Tick, Sub()
+                                           For Each Blad As Form In Application.OpenForms.OfType(Of Form).Where(Function(O) O.Modal AndAlso O.Text = "Blad").ToList
+                                               Bledy.Add(Blad.Controls.OfType(Of Label).Single.Text)
+                                               Blad.Close()
+                                           Next
+                                       End Sub
+                Zegar.Start()
+                Odpowiedz("Odśwież", AddressOf Okno.Button_Odswiez.PerformClick)
+            End Using
+            Assert.Empty(Bledy)
+            Assert.Equal(2, Okno.DGV_UZ.Rows.Count)
+            Wybierz_UZ(Okno, "KURA_ROSOL")
+            Okno.TextBox_Surowce_Filtruj.Text = "kurczak"
+            Okno.Button_Filtruj_Surowce.PerformClick()
+            Wybierz_UZ(Okno, "GULASZ")
+            Assert.Equal(0, Okno.DGV_Surowce.Rows.Count)
+            Assert.Equal({"ROSOL_W"}, Kolumna(Okno.DGV_Wyroby, "DGV_Wyroby_Kod").Select(Function(K) K.ToString))
+            W_Oknie(Of Form2)(AddressOf Okno.Button_Dodaj_Surowiec.PerformClick,
+                Sub(D)
+                    Wybierz(D, "KURCZAK")
+                    D.Button_Wybierz.PerformClick()
+                End Sub)
+            Assert.Equal({"KURCZAK"}, Kody(Okno.DGV_Surowce))
         End Using
     End Sub
 

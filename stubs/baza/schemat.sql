@@ -32,6 +32,7 @@ INSERT INTO cdn.Towary VALUES
   (1, 'KURA_PIECZONA', '5900000000011', 'Kura pieczona', 0, 1, 0, 'szt', 1),
   (2, 'KURA_ROSOL', '5900000000028', 'Rosół z kury', 0, 1, 0, 'szt', 1),
   (3, 'SALATKA', '5900000000035', 'Sałatka warzywna', 0, 1, 0, 'szt', 1),
+  (4, 'GULASZ', '5900000000042', 'Gulasz (bez receptury surowców)', 0, 1, 0, 'szt', 1),
   (11, 'KURCZAK', '5900000000110', 'Kurczak tuszka', 1, 0, 0, 'kg', 1),
   (12, 'PRZYPRAWA', '5900000000127', 'Przyprawa do drobiu', 1, 0, 0, 'szt', 1),
   (13, 'WARZYWA', '5900000000134', 'Włoszczyzna', 1, 0, 0, 'kg', 1),
@@ -48,14 +49,16 @@ INSERT INTO cdn.TwrJMZ (TwJZ_TwrID, TwJZ_JM, TwJZ_JMPrzelicznikL, TwJZ_JMPrzelic
 INSERT INTO cdn.ProdReceptury VALUES
   (1, 1, 'SUROWCE', 'Surowce kury pieczonej', 'szt', 1, 1), (2, 1, 'WYROBY', 'Wyroby kury pieczonej', 'szt', 1, 0),
   (3, 2, 'SUROWCE', 'Surowce rosołu', 'szt', 1, 1), (4, 2, 'WYROBY', 'Wyroby rosołu', 'szt', 1, 0),
-  (5, 3, 'SUROWCE', 'Surowce sałatki', 'szt', 1, 1), (6, 3, 'WYROBY', 'Wyroby sałatki', 'szt', 1, 0);
+  (5, 3, 'SUROWCE', 'Surowce sałatki', 'szt', 1, 1), (6, 3, 'WYROBY', 'Wyroby sałatki', 'szt', 1, 0),
+  (7, 4, 'WYROBY', 'Wyroby gulaszu', 'szt', 1, 0);
 INSERT INTO cdn.ProdSkladniki (PdS_PdRId, PdS_TwrId, PdS_MagId, PdS_ProdId, PdS_Ilosc, PdS_Jm, PdS_IloscJM, PdS_JMPrzelicznikL, PdS_JMPrzelicznikM) VALUES
   (1, 11, 1, 21, 1.5, 'kg', 1.5, 1, 1), (1, 12, 2, 21, 2, 'opak', 0.2, 10, 1), (1, 14, 1, 21, 1, 'godz', 1, 1, 1), (1, 13, 2, 21, 0.2, 'kg', 0.2, 1, 1),
   (2, 21, 1, NULL, 1, 'szt', 1, 1, 1),
   (3, 11, 1, 22, 0.5, 'kg', 0.5, 1, 1), (3, 13, 1, 22, 0.3, 'kg', 0.3, 1, 1),
   (4, 22, 2, NULL, 2, 'l', 2, 1, 1), (4, 25, 1, NULL, 1, 'l', 1, 1, 1),
   (5, 13, 1, 23, 0.4, 'kg', 0.4, 1, 1),
-  (6, 23, 1, NULL, 1, 'szt', 1, 1, 1);
+  (6, 23, 1, NULL, 1, 'szt', 1, 1, 1),
+  (7, 22, 1, NULL, 1, 'l', 1, 1, 1);
 
 -- Stock: the stock movements of an item in a warehouse; what is available on a date is their sum up to it, and
 -- the shortage (TwI_Braki) is what of that lies below zero. The maker installs the two functions in the database.
