@@ -239,21 +239,30 @@ Partial Public Class Form1
                 End If
             End Try
 
-            ' Linking is attempted only when the registry value is "TAK" and both documents exist.
-            If Rejestr_Odczytaj("Wiązać dokumenty <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK" AndAlso DokumentHaMag IsNot Nothing AndAlso DokumentHaMag_Wyjsciowy IsNot Nothing Then
-                Dim SerwisHaMag As CDNHlmn.SerwisHaMag = JK_OPT_Sesja.CreateObject("CDN.SerwisHaMag")
-                Dim Recordset1 As ADODB.Recordset = JK_OPT_Sesja.CreateObject("ADODB.Recordset")
+            Try
+                ' Linking is attempted only when the registry value is "TAK" and both documents exist.
+                If Rejestr_Odczytaj("Wiązać dokumenty <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK" AndAlso DokumentHaMag IsNot Nothing AndAlso DokumentHaMag_Wyjsciowy IsNot Nothing Then
+                    Dim SerwisHaMag As CDNHlmn.SerwisHaMag = JK_OPT_Sesja.CreateObject("CDN.SerwisHaMag")
+                    Dim Recordset1 As ADODB.Recordset = JK_OPT_Sesja.CreateObject("ADODB.Recordset")
 
-                ' The query returns a single row whose ID column holds the receipt document's ID.
-                ' This recordset is what DodajRelacje receives.
-                Recordset1.Open("select ID= " & DokumentHaMag.ID, JK_OPT_Sesja.Connection, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic, 1)
+                    ' The query returns a single row whose ID column holds the receipt document's ID.
+                    ' This recordset is what DodajRelacje receives.
+                    Recordset1.Open("select ID= " & DokumentHaMag.ID, JK_OPT_Sesja.Connection, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic, 1)
 
-                DokumentHaMag_Wyjsciowy.DodajRelacje(Recordset1, 0, 304, 0, DokumentHaMag.ID)
-            End If
+                    DokumentHaMag_Wyjsciowy.DodajRelacje(Recordset1, 0, 304, 0, DokumentHaMag.ID)
+                    Recordset1.Close()
+                End If
 
-            ' This second save stores the Uwagi cross-references and the relation added after the
-            ' documents were first saved.
-            JK_OPT_Sesja.save()
+                ' This second save stores the Uwagi cross-references and the relation added after the
+                ' documents were first saved.
+                JK_OPT_Sesja.save()
+            Catch ex As Exception
+                If IsNothing(ex.InnerException) = False Then
+                    Form_Status_Dodaj_Opis("#CBłąd: " & ex.Message & " " & ex.InnerException.Message)
+                Else
+                    Form_Status_Dodaj_Opis("#CBłąd: " & ex.Message)
+                End If
+            End Try
 
 
         End If

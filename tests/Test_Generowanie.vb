@@ -77,4 +77,29 @@ Public Class Test_Generowanie
         End Using
     End Sub
 
+    ' A database error while the documents are linked and saved again is an error line; the session ends, the panel is enabled.
+    <Fact>
+    Sub J15_Blad_bazy_przy_wiazaniu_to_blad_w_statusie()
+        Using Okno As Form1 = Otworz_Form1(), Baza As New Npgsql.NpgsqlConnection(Polaczenie_Bazy)
+            Baza.Open()
+            Rejestr_Zapisz("Wiązać dokumenty <Tak/Nie>", "Tak")
+            Wybierz_UZ(Okno, "KURA_ROSOL")
+            Dim Linie As List(Of ListViewItem) = Nothing
+            Using Polecenie As New Npgsql.NpgsqlCommand("REVOKE INSERT ON CDN.TraNagRelacje FROM CURRENT_USER", Baza)
+                Polecenie.ExecuteNonQuery()
+            End Using
+            Try
+                Generuj(Okno, Linie)
+            Finally
+                Using Polecenie As New Npgsql.NpgsqlCommand("GRANT INSERT ON CDN.TraNagRelacje TO CURRENT_USER", Baza)
+                    Polecenie.ExecuteNonQuery()
+                End Using
+            End Try
+            Assert.Equal(Color.Red, Linie.Last.ForeColor)
+            Assert.Contains("tranagrelacje", Linie.Last.Text)
+            Assert.Null(JK_OPT_Sesja)
+            Assert.True(Okno.Panel_ALL.Enabled)
+        End Using
+    End Sub
+
 End Class

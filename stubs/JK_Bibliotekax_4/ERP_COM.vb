@@ -236,5 +236,10 @@ Namespace Global.ADODB
         Public Sub Open(ByVal Zapytanie As String, ByVal Polaczenie As Object, ByVal _Kursor As CursorTypeEnum, ByVal _Blokada As LockTypeEnum, ByVal _Opcje As Integer)
             Tabela = Wykonaj_Select(Zapytanie, Polaczenie)
         End Sub
+
+        ''' <summary>Releases the rows read.</summary>
+        Public Sub Close()
+            Tabela = Nothing
+        End Sub
     End Class
 End Namespace
