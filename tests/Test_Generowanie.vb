@@ -85,15 +85,11 @@ Public Class Test_Generowanie
             Rejestr_Zapisz("Wiązać dokumenty <Tak/Nie>", "Tak")
             Wybierz_UZ(Okno, "KURA_ROSOL")
             Dim Linie As List(Of ListViewItem) = Nothing
-            Using Polecenie As New Npgsql.NpgsqlCommand("REVOKE INSERT ON CDN.TraNagRelacje FROM CURRENT_USER", Baza)
-                Polecenie.ExecuteNonQuery()
-            End Using
+            Call New Npgsql.NpgsqlCommand("REVOKE INSERT ON CDN.TraNagRelacje FROM CURRENT_USER", Baza).ExecuteNonQuery()
             Try
                 Generuj(Okno, Linie)
             Finally
-                Using Polecenie As New Npgsql.NpgsqlCommand("GRANT INSERT ON CDN.TraNagRelacje TO CURRENT_USER", Baza)
-                    Polecenie.ExecuteNonQuery()
-                End Using
+                Call New Npgsql.NpgsqlCommand("GRANT INSERT ON CDN.TraNagRelacje TO CURRENT_USER", Baza).ExecuteNonQuery()
             End Try
             Assert.Equal(Color.Red, Linie.Last.ForeColor)
             Assert.Contains("tranagrelacje", Linie.Last.Text)
