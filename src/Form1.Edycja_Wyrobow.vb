@@ -8,11 +8,11 @@ Partial Public Class Form1
     Inherits Form_Pusta
 
 
-    Private Sub DGV_wyroby_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV_Wyroby.CellEndEdit
+    Private Sub DGV_Wyroby_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV_Wyroby.CellEndEdit
         Dim DGVRow As DataGridViewRow = DGV_Wyroby.Rows(e.RowIndex)
         ' The item DataRows for the document are taken from Tag(1) of the first selected row in
         ' DGV_UZ, so a row there must be selected before a product cell is edited.
-        Dim DdPdRek() As DataRow = DGV_UZ.SelectedRows(0).Tag(1)
+        Dim Rows_Wyroby() As DataRow = DGV_UZ.SelectedRows(0).Tag(1)
         '----sprawdz czy zreki
         Try
             If e.ColumnIndex = DGVRow.Cells("DGV_Wyroby_IloscZreki").ColumnIndex Then
@@ -72,13 +72,13 @@ Partial Public Class Form1
 
         ' The item with the same row id (_ROW_ID_) gets both corrections. If no item matches,
         ' nothing is stored.
-        For Each rowUZ As DataRow In DdPdRek
-            If rowUZ("_ROW_ID_") = DGVRow.Cells("DGV_Wyroby_ROWid").Value Then
-                rowUZ("IloscZreki") = CDbl(DGVRow.Cells("DGV_Wyroby_IloscZreki").Value.ToString.Replace(".", ",").Replace(" ", ""))
-                rowUZ("CenaZreki") = CDbl(DGVRow.Cells("DGV_Wyroby_CenaZreki").Value.ToString.Replace(".", ",").Replace(" ", ""))
+        For Each Rows_Wyroby_CDR As DataRow In Rows_Wyroby
+            If Rows_Wyroby_CDR("_ROW_ID_") = DGVRow.Cells("DGV_Wyroby_ROWid").Value Then
+                Rows_Wyroby_CDR("IloscZreki") = CDbl(DGVRow.Cells("DGV_Wyroby_IloscZreki").Value.ToString.Replace(".", ",").Replace(" ", ""))
+                Rows_Wyroby_CDR("CenaZreki") = CDbl(DGVRow.Cells("DGV_Wyroby_CenaZreki").Value.ToString.Replace(".", ",").Replace(" ", ""))
                 ' AcceptChanges marks the row as unchanged, so these corrections do not show as
                 ' pending modifications.
-                rowUZ.AcceptChanges()
+                Rows_Wyroby_CDR.AcceptChanges()
                 Exit Sub
             End If
         Next

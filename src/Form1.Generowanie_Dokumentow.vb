@@ -33,19 +33,19 @@ Partial Public Class Form1
 
                 ' This collects the distinct warehouse symbols in first-seen order. One issue
                 ' document is created per warehouse, holding only that warehouse's rows.
-                Dim Mzd As New ArrayList
+                Dim Magazyny_RW As New ArrayList
 
                 For Each wiersz As DataRow In Tabela_DGV.Rows
 
-                    If Mzd.IndexOf(wiersz("Mag_Symbol")) = -1 Then
+                    If Magazyny_RW.IndexOf(wiersz("Mag_Symbol")) = -1 Then
 
-                        Mzd.Add(wiersz("Mag_Symbol"))
+                        Magazyny_RW.Add(wiersz("Mag_Symbol"))
 
                     End If
 
                 Next
 
-                For Each magaz As String In Mzd
+                For Each magaz As String In Magazyny_RW
 
                     Try
 
@@ -134,19 +134,19 @@ Partial Public Class Form1
 
                 Dim Tabela_DGV As DataTable = DirectCast(DGV_Wyroby.DataSource, DataTable)
 
-                Dim Mzd2 As New ArrayList
+                Dim Magazyny_PW As New ArrayList
 
                 For Each wiersz As DataRow In Tabela_DGV.Rows
 
-                    If Mzd2.IndexOf(wiersz("Mag_Symbol")) = -1 Then
+                    If Magazyny_PW.IndexOf(wiersz("Mag_Symbol")) = -1 Then
 
-                        Mzd2.Add(wiersz("Mag_Symbol"))
+                        Magazyny_PW.Add(wiersz("Mag_Symbol"))
 
                     End If
 
                 Next
 
-                For Each magaz As String In Mzd2
+                For Each magaz As String In Magazyny_PW
 
                     Try
 
@@ -305,7 +305,7 @@ Partial Public Class Form1
 
     Private Sub DGV_Wyroby_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DGV_Wyroby.DataError
         ' Mono's grid cannot parse an entry that is empty (or not a number): it ends the edit as no value (DBNull).
-        If e.Context = DataGridViewDataErrorContexts.Commit Then DGV_Wyroby.CurrentCell.Value = DBNull.Value : DGV_Wyroby.CancelEdit() : DGV_wyroby_CellEndEdit(sender, New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
+        If e.Context = DataGridViewDataErrorContexts.Commit Then DGV_Wyroby.CurrentCell.Value = DBNull.Value : DGV_Wyroby.CancelEdit() : DGV_Wyroby_CellEndEdit(sender, New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
     End Sub
 
     Private Sub Button_Filtruj_Wyroby_Click(sender As Object, e As EventArgs) Handles Button_Filtruj_Wyroby.Click

@@ -8,14 +8,10 @@ Imports JK_Bibliotekax_4.Form_Komunikat_Module
 Partial Public Class Form1
     Inherits JK_Bibliotekax_4.Form_Pusta
 
-#Region "Komponenty"
-
-#End Region
-
 #Region "Wczytywanie danych"
     Private Sub Wczytaj_Dane_Wyroby()
         Dim TMP_RowsA As Data.DataTable
-        Dim TMP_RowsB As Data.DataRow()
+        Dim TMP_Rows_Wyroby As Data.DataRow()
         Dim TMP_DGV_Wyroby As Data.DataTable
         ' top(0) returns no rows but the full column set, so the grid keeps its columns when the
         ' product has no WYROBY rows.
@@ -26,18 +22,18 @@ Partial Public Class Form1
         DGV_Wyroby.Columns("DGV_Wyroby_Receptura").Visible = False
 
         If DGV_UZ.SelectedRows.Count > 0 Then
-            TMP_RowsB = DGV_UZ.SelectedRows.Item(0).Tag(1)
-            If TMP_RowsB.Length > 0 Then
-                TMP_DGV_Wyroby = TMP_RowsB.CopyToDataTable
+            TMP_Rows_Wyroby = DGV_UZ.SelectedRows.Item(0).Tag(1)
+            If TMP_Rows_Wyroby.Length > 0 Then
+                TMP_DGV_Wyroby = TMP_Rows_Wyroby.CopyToDataTable
                 DGV_Wyroby.DataSource = TMP_DGV_Wyroby
             End If
 
             If TextBox_Wyroby_Filtruj.Text.Trim <> "" Then
                 ' Apostrophes are doubled so the text stays inside the quoted literal of the
                 ' DataTable.Select expression.
-                Dim sTR_Filtr As String = TextBox_Wyroby_Filtruj.Text.Trim.Replace("'", "''")
+                Dim STR_Filtr As String = TextBox_Wyroby_Filtruj.Text.Trim.Replace("'", "''")
                 ' CopyToDataTable throws when given no rows, so an empty match gives an empty clone.
-                Dim TMP_Znalezione As Data.DataRow() = TMP_DGV_Wyroby.Select(" Receptura like  '%" & sTR_Filtr & "%' or Twr_Kod like '%" & sTR_Filtr & "%' or Twr_EAN like '%" & sTR_Filtr & "%' or Twr_Nazwa like '%" & sTR_Filtr & "%' or Mag_Symbol like '%" & sTR_Filtr & "%' ")
+                Dim TMP_Znalezione As Data.DataRow() = TMP_DGV_Wyroby.Select(" Receptura like  '%" & STR_Filtr & "%' or Twr_Kod like '%" & STR_Filtr & "%' or Twr_EAN like '%" & STR_Filtr & "%' or Twr_Nazwa like '%" & STR_Filtr & "%' or Mag_Symbol like '%" & STR_Filtr & "%' ")
                 TMP_DGV_Wyroby = If(TMP_Znalezione.Length > 0, TMP_Znalezione.CopyToDataTable, TMP_DGV_Wyroby.Clone)
             End If
 
@@ -97,10 +93,10 @@ Partial Public Class Form1
                     "Twr_EAN like '%" & TextBox_UZ_Filtruj.Text.Trim.Replace("'", "''") & "%' or  " &
                     "Twr_Nazwa like '%" & TextBox_UZ_Filtruj.Text.Trim.Replace("'", "''") & "%' ) "
             End If
-            Dim TMP_V_RowsA As Data.DataTable = Tabela_Select(STR_Select, STR_From, STR_Where, "Twr_Kod", False, 0)
+            Dim TMP_V_Uslugi As Data.DataTable = Tabela_Select(STR_Select, STR_From, STR_Where, "Twr_Kod", False, 0)
             ' Only "TAK", in any case and after trimming, turns the option on.
-            Dim pokaz_kod As Boolean = If(JK_Rejestry.Rejestr_Odczytaj("Pokaż KOD <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK", True, False)
-            Dim pokaz_ean As Boolean = If(JK_Rejestry.Rejestr_Odczytaj("Pokaż EAN <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK", True, False)
+            Dim pokaz_kod As Boolean = JK_Rejestry.Rejestr_Odczytaj("Pokaż KOD <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK"
+            Dim pokaz_ean As Boolean = JK_Rejestry.Rejestr_Odczytaj("Pokaż EAN <Tak/Nie>", False).ToString.Trim.ToUpper = "TAK"
             ' Braki always exists as a column. In this mode it holds shortages on the chosen date
             ' from JK_Dostepne_MAG_TWR; otherwise it is a constant 0.00.
             If RadioButton_UZ_BrakProduktuNaDzien.Checked Then
@@ -123,64 +119,61 @@ Partial Public Class Form1
             DGV_UZ.Rows.Clear()
 
             Dim ROW_UZ As Integer
-            For Each V_Row_A As Data.DataRow In TMP_V_RowsA.Rows
+            For Each V_Row_Usluga As Data.DataRow In TMP_V_Uslugi.Rows
                 ' Rows.Add returns the index of the new row, which is used for the cells below.
                 ROW_UZ = DGV_UZ.Rows.Add(1)
                 ' The cell shows the optional code and EAN, a line break, then the name. An empty
                 ' name falls back to the code when codes are shown.
-                DGV_UZ.Rows(ROW_UZ).Cells(0).Value = IIf(pokaz_kod, V_Row_A("Kod"), "") & IIf(pokaz_ean, V_Row_A("EAN"), "") & vbCrLf & IIf(V_Row_A("Nazwa").ToString.Trim = "" And pokaz_kod, V_Row_A("KOD"), V_Row_A("Nazwa"))
+                DGV_UZ.Rows(ROW_UZ).Cells(0).Value = IIf(pokaz_kod, V_Row_Usluga("Kod"), "") & IIf(pokaz_ean, V_Row_Usluga("EAN"), "") & vbCrLf & IIf(V_Row_Usluga("Nazwa").ToString.Trim = "" And pokaz_kod, V_Row_Usluga("KOD"), V_Row_Usluga("Nazwa"))
 
                 TS_Lewy.Refresh()
 
-                Dim TMP_V_RowsB As Data.DataTable = Tabela_Select("PdR_PdRId, PdR_TwrId, '[' + PdR_Kod +'] '+ PdR_Nazwa as Nazwa, PdR_Domyslna, PdR_Kod", "CDN.ProdReceptury", "PdR_TwrId = " & V_Row_A("Twr_TwrId"), "PdR_TwrId, PdR_Kod", False, 0)
+                Dim TMP_V_Receptury As Data.DataTable = Tabela_Select("PdR_PdRId, PdR_TwrId, '[' + PdR_Kod +'] '+ PdR_Nazwa as Nazwa, PdR_Domyslna, PdR_Kod", "CDN.ProdReceptury", "PdR_TwrId = " & V_Row_Usluga("Twr_TwrId"), "PdR_TwrId, PdR_Kod", False, 0)
                 Dim PierwszyPDR As Boolean = True
                 ' Empty until a SUROWCE or WYROBY recipe is read, so a missing recipe gives no rows.
-                Dim TMP_V_RowsC As DataTable = New DataTable
-                Dim TMP_V_RowsD As DataTable = New DataTable
-                For Each V_Row_B As Data.DataRow In TMP_V_RowsB.Rows
+                Dim TMP_V_Surowce As DataTable = New DataTable
+                Dim TMP_V_Wyroby As DataTable = New DataTable
+                For Each V_Row_Receptura As Data.DataRow In TMP_V_Receptury.Rows
                     ' Only recipes coded SUROWCE and WYROBY are used and others are ignored. A
                     ' later recipe with the same code replaces the earlier one's rows.
-                    Select Case V_Row_B("PdR_Kod")
+                    Select Case V_Row_Receptura("PdR_Kod")
 
                             '### SUROWCE ###
                         Case "SUROWCE"
 
                             ' Raw material prices are taken from price list number 1 only; the
                             ' WYROBY query below has no such condition.
-                            TMP_V_RowsC = Tabela_Select(Select_Surowce_Wyroby, From_Surowce, "(CDN.ProdSkladniki.PdS_PdRId = " & V_Row_B("PdR_PdRId") & ") AND (CDN.TwrCeny.TwC_TwCNumer = 1)", "", False, 0)
+                            TMP_V_Surowce = Tabela_Select(Select_Surowce_Wyroby, From_Surowce, "(CDN.ProdSkladniki.PdS_PdRId = " & V_Row_Receptura("PdR_PdRId") & ") AND (CDN.TwrCeny.TwC_TwCNumer = 1)", "", False, 0)
                             Dim _ROW_ID_Licznik_S As Integer = 0
-                            For Each V_Row_A_2 As Data.DataRow In TMP_V_RowsC.Rows
+                            For Each V_Row_Skladnik As Data.DataRow In TMP_V_Surowce.Rows
                                 _ROW_ID_Licznik_S += 1
                                 ' _ROW_ID_ numbers rows from 1 within each recipe. AcceptChanges
                                 ' returns each row to Unchanged after the write.
-                                V_Row_A_2.Item("_ROW_ID_") = _ROW_ID_Licznik_S
-                                V_Row_A_2.AcceptChanges()
+                                V_Row_Skladnik.Item("_ROW_ID_") = _ROW_ID_Licznik_S
+                                V_Row_Skladnik.AcceptChanges()
                             Next
 
 
                             '### WYROBY ###
                         Case "WYROBY"
-                            TMP_V_RowsD = Tabela_Select(Select_Surowce_Wyroby, From_Surowce_Wyroby, "(CDN.ProdSkladniki.PdS_PdRId = " & V_Row_B("PdR_PdRId") & ")  ", "", False, 0)
+                            TMP_V_Wyroby = Tabela_Select(Select_Surowce_Wyroby, From_Surowce_Wyroby, "(CDN.ProdSkladniki.PdS_PdRId = " & V_Row_Receptura("PdR_PdRId") & ")  ", "", False, 0)
                             Dim _ROW_ID_Licznik_W As Integer = 0
-                            For Each V_Row_A_2 As Data.DataRow In TMP_V_RowsD.Rows
+                            For Each V_Row_Skladnik As Data.DataRow In TMP_V_Wyroby.Rows
                                 _ROW_ID_Licznik_W += 1
-                                V_Row_A_2.Item("_ROW_ID_") = _ROW_ID_Licznik_W
-                                V_Row_A_2.AcceptChanges()
+                                V_Row_Skladnik.Item("_ROW_ID_") = _ROW_ID_Licznik_W
+                                V_Row_Skladnik.AcceptChanges()
                             Next
 
                     End Select
                 Next
-                Dim GldGrdVrw As DataGridViewRow = DGV_UZ.Rows(ROW_UZ)
                 ' Tag layout read elsewhere: index 0 holds the SUROWCE component rows, index 1 the
                 ' WYROBY rows, index 2 the multiplier as it stood at load time. Select() with no
                 ' filter returns every row of the table as an array.
-                GldGrdVrw.Tag = New Object() {TMP_V_RowsC.Select(), TMP_V_RowsD.Select(), NumericUpDown_Wielokrotnosc.Value}
+                DGV_UZ.Rows(ROW_UZ).Tag = New Object() {TMP_V_Surowce.Select(), TMP_V_Wyroby.Select(), NumericUpDown_Wielokrotnosc.Value}
 
             Next
             If RadioButton_UZ_BrakSurowca.Checked Then
                 oo()
-            End If
-            If RadioButton_UZ_BrakProduktuNaDzien.Checked Then
             End If
             ' Mono sizes no row by AutoSizeRowsMode: without this the first row shows blank.
             DGV_UZ.AutoResizeRows()

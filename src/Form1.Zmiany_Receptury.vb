@@ -58,8 +58,8 @@ Partial Public Class Form1
 
   Private Sub Button_Dodaj_Surowiec_Click(sender As Object, e As EventArgs) Handles Button_Dodaj_Surowiec.Click
 
-    Dim x As Form2 = New Form2
-    If x.ShowDialog(Me) = DialogResult.OK Then
+    Dim Form_Dodaj As Form2 = New Form2
+    If Form_Dodaj.ShowDialog(Me) = DialogResult.OK Then
 
       ' CopyToDataTable throws on an empty array, so an empty Tag(0) starts from the empty
       ' top(0) table. The edit works on this copy, and the copy replaces the array at the end.
@@ -72,37 +72,37 @@ Partial Public Class Form1
       ' assumes the item has a matching price.
       Dim DT_Towar As DataTable = Tabela_Select("Twr_JM, TwC_Wartosc, TwC_Waluta, isnull(TwJZ_JMPrzelicznikL,1) as TwJZ_JMPrzelicznikL, isnull(TwJZ_JMPrzelicznikM,1) as TwJZ_JMPrzelicznikM",
                                                  "CDN.Towary INNER JOIN CDN.TwrCeny ON CDN.Towary.Twr_TwrId = CDN.TwrCeny.TwC_TwrID AND CDN.Towary.Twr_TwCNumer = CDN.TwrCeny.TwC_TwCNumer LEFT OUTER JOIN CDN.TwrJMZ ON CDN.Towary.Twr_TwrId = CDN.TwrJMZ.TwJZ_TwrID",
-                                                 "(CDN.Towary.Twr_TwrId = " & x._TowarID & ") AND (CDN.TwrJMZ.TwJZ_JM = N'" & Replace(x._JM, "'", "''") & "' or CDN.Towary.Twr_JM = N'" & Replace(x._JM, "'", "''") & "')")
+                                                 "(CDN.Towary.Twr_TwrId = " & Form_Dodaj._TowarID & ") AND (CDN.TwrJMZ.TwJZ_JM = N'" & Replace(Form_Dodaj._JM, "'", "''") & "' or CDN.Towary.Twr_JM = N'" & Replace(Form_Dodaj._JM, "'", "''") & "')")
 
-      Dim DT_Magazyn As DataTable = Tabela_Select("Mag_Magid", "cdn.Magazyny", "Mag_Symbol = '" & Replace(x._Magazyn, "'", "''") & "'")
+      Dim DT_Magazyn As DataTable = Tabela_Select("Mag_Magid", "cdn.Magazyny", "Mag_Symbol = '" & Replace(Form_Dodaj._Magazyn, "'", "''") & "'")
 
       ' Only the first column is given a value here (1); the rest are filled below.
       R = DT.Rows.Add(1)
 
-      R("PdR_Kod") = x._TowarKod
-      R("PdR_JM") = x._JM
-      R("PdR_TwrId") = x._TowarID
+      R("PdR_Kod") = Form_Dodaj._TowarKod
+      R("PdR_JM") = Form_Dodaj._JM
+      R("PdR_TwrId") = Form_Dodaj._TowarID
 
       R("IloscSurowca") = 0
       ' Manual rows keep their quantity in IloscZreki. CenaZreki stays 0, so the value rule falls
       ' back to the cena column.
       R("Receptura") = "z ręki"
-      R("IloscZreki") = x._Ilosc
+      R("IloscZreki") = Form_Dodaj._Ilosc
       R("CenaZreki") = 0.0
 
-      R("PdS_TwrId") = x._TowarID
+      R("PdS_TwrId") = Form_Dodaj._TowarID
       R("PdS_MagId") = DT_Magazyn.Rows(0)("Mag_Magid")
       R("PdS_Ilosc") = 0
       R("PdS_IloscJM0") = 0
-      R("PdS_Jm") = x._JM
+      R("PdS_Jm") = Form_Dodaj._JM
       R("PdS_IloscJM") = 0
 
 
-      R("Twr_Kod") = x._TowarKod
-      R("Twr_EAN") = x._TowarEan
-      R("Twr_Nazwa") = x._TowarNazwa
-      R("Twr_Typ") = x._TowarTyp
-      R("Mag_Symbol") = x._Magazyn
+      R("Twr_Kod") = Form_Dodaj._TowarKod
+      R("Twr_EAN") = Form_Dodaj._TowarEan
+      R("Twr_Nazwa") = Form_Dodaj._TowarNazwa
+      R("Twr_Typ") = Form_Dodaj._TowarTyp
+      R("Mag_Symbol") = Form_Dodaj._Magazyn
       R("Twr_JM") = DT_Towar.Rows(0)("Twr_JM")
       R("TwC_Wartosc") = 0.0
       R("TwC_Waluta") = DT_Towar.Rows(0)("TwC_Waluta")
@@ -111,7 +111,7 @@ Partial Public Class Form1
       R("Wartosc") = 0.0
       ' When the chosen unit differs from the base unit, the base price is scaled by
       ' TwJZ_JMPrzelicznikL / TwJZ_JMPrzelicznikM. For example, 10 × 12 / 1 = 120.
-      R("cena") = DT_Towar.Rows(0)("TwC_Wartosc") * IIf(DT_Towar.Rows(0)("Twr_JM") <> x._JM, DT_Towar.Rows(0)("TwJZ_JMPrzelicznikL") / DT_Towar.Rows(0)("TwJZ_JMPrzelicznikM"), 1)
+      R("cena") = DT_Towar.Rows(0)("TwC_Wartosc") * IIf(DT_Towar.Rows(0)("Twr_JM") <> Form_Dodaj._JM, DT_Towar.Rows(0)("TwJZ_JMPrzelicznikL") / DT_Towar.Rows(0)("TwJZ_JMPrzelicznikM"), 1)
 
 
       DT.AcceptChanges()
@@ -156,11 +156,11 @@ Partial Public Class Form1
   End Sub
   Private Sub Button_Dodaj_Wyrob_Click(sender As Object, e As EventArgs) Handles Button_Dodaj_Wyrob.Click
 
-    Dim x As Form2 = New Form2
+    Dim Form_Dodaj As Form2 = New Form2
     ' Unlike the raw-material dialog, this one sets _Wszystkie.
-    x._Wszystkie = True
+    Form_Dodaj._Wszystkie = True
 
-    If x.ShowDialog(Me) = DialogResult.OK Then
+    If Form_Dodaj.ShowDialog(Me) = DialogResult.OK Then
 
       ' Same flow as adding a raw material, but on the product rows in Tag(1).
       Dim Rows() As DataRow = DGV_UZ.SelectedRows(0).Tag(1)
@@ -169,41 +169,41 @@ Partial Public Class Form1
 
       Dim DT_Towar As DataTable = Tabela_Select("Twr_JM, TwC_Wartosc, TwC_Waluta, isnull(TwJZ_JMPrzelicznikL,1) as TwJZ_JMPrzelicznikL, isnull(TwJZ_JMPrzelicznikM,1) as TwJZ_JMPrzelicznikM",
                                                  "CDN.Towary INNER JOIN CDN.TwrCeny ON CDN.Towary.Twr_TwrId = CDN.TwrCeny.TwC_TwrID AND CDN.Towary.Twr_TwCNumer = CDN.TwrCeny.TwC_TwCNumer LEFT OUTER JOIN CDN.TwrJMZ ON CDN.Towary.Twr_TwrId = CDN.TwrJMZ.TwJZ_TwrID",
-                                                 "(CDN.Towary.Twr_TwrId = " & x._TowarID & ") AND (CDN.TwrJMZ.TwJZ_JM = N'" & Replace(x._JM, "'", "''") & "' or CDN.Towary.Twr_JM = N'" & Replace(x._JM, "'", "''") & "')")
+                                                 "(CDN.Towary.Twr_TwrId = " & Form_Dodaj._TowarID & ") AND (CDN.TwrJMZ.TwJZ_JM = N'" & Replace(Form_Dodaj._JM, "'", "''") & "' or CDN.Towary.Twr_JM = N'" & Replace(Form_Dodaj._JM, "'", "''") & "')")
 
-      Dim DT_Magazyn As DataTable = Tabela_Select("Mag_Magid", "cdn.Magazyny", "Mag_Symbol = '" & Replace(x._Magazyn, "'", "''") & "'")
+      Dim DT_Magazyn As DataTable = Tabela_Select("Mag_Magid", "cdn.Magazyny", "Mag_Symbol = '" & Replace(Form_Dodaj._Magazyn, "'", "''") & "'")
 
       R = DT.Rows.Add(1)
 
-      R("PdR_Kod") = x._TowarKod
-      R("PdR_JM") = x._JM
-      R("PdR_TwrId") = x._TowarID
+      R("PdR_Kod") = Form_Dodaj._TowarKod
+      R("PdR_JM") = Form_Dodaj._JM
+      R("PdR_TwrId") = Form_Dodaj._TowarID
 
       R("IloscSurowca") = 0
       R("Receptura") = "z ręki"
-      R("IloscZreki") = x._Ilosc
+      R("IloscZreki") = Form_Dodaj._Ilosc
       R("CenaZreki") = 0.0
 
-      R("PdS_TwrId") = x._TowarID
+      R("PdS_TwrId") = Form_Dodaj._TowarID
       R("PdS_MagId") = DT_Magazyn.Rows(0)("Mag_Magid")
       R("PdS_Ilosc") = 0
       R("PdS_IloscJM0") = 0
-      R("PdS_Jm") = x._JM
+      R("PdS_Jm") = Form_Dodaj._JM
       R("PdS_IloscJM") = 0
 
 
-      R("Twr_Kod") = x._TowarKod
-      R("Twr_EAN") = x._TowarEan
-      R("Twr_Nazwa") = x._TowarNazwa
-      R("Twr_Typ") = x._TowarTyp
-      R("Mag_Symbol") = x._Magazyn
+      R("Twr_Kod") = Form_Dodaj._TowarKod
+      R("Twr_EAN") = Form_Dodaj._TowarEan
+      R("Twr_Nazwa") = Form_Dodaj._TowarNazwa
+      R("Twr_Typ") = Form_Dodaj._TowarTyp
+      R("Mag_Symbol") = Form_Dodaj._Magazyn
       R("Twr_JM") = DT_Towar.Rows(0)("Twr_JM")
       R("TwC_Wartosc") = 0.0
       R("TwC_Waluta") = DT_Towar.Rows(0)("TwC_Waluta")
       R("CenaSurowca") = DT_Towar.Rows(0)("TwC_Wartosc")
       R("Braki") = 0.0
       R("Wartosc") = 0.0
-      R("cena") = DT_Towar.Rows(0)("TwC_Wartosc") * IIf(DT_Towar.Rows(0)("Twr_JM") <> x._JM, DT_Towar.Rows(0)("TwJZ_JMPrzelicznikL") / DT_Towar.Rows(0)("TwJZ_JMPrzelicznikM"), 1)
+      R("cena") = DT_Towar.Rows(0)("TwC_Wartosc") * IIf(DT_Towar.Rows(0)("Twr_JM") <> Form_Dodaj._JM, DT_Towar.Rows(0)("TwJZ_JMPrzelicznikL") / DT_Towar.Rows(0)("TwJZ_JMPrzelicznikM"), 1)
 
       DT.AcceptChanges()
 

@@ -94,7 +94,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub RadioButton_UZ_BrakSurowcaNaDzien_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton_UZ_BrakProduktuNaDzien.CheckedChanged
+    Private Sub RadioButton_UZ_BrakProduktuNaDzien_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton_UZ_BrakProduktuNaDzien.CheckedChanged
         If _load Then Exit Sub
         If RadioButton_UZ_BrakProduktuNaDzien.Checked Then
             DTP_StanNa.Enabled = True
@@ -150,7 +150,7 @@ Partial Public Class Form1
         Wczytaj_Dane_Wyroby()
     End Sub
 
-    Private Sub Button_Filtruj_Towary_Click(sender As Object, e As EventArgs) Handles Button_Filtruj_Surowce.Click
+    Private Sub Button_Filtruj_Surowce_Click(sender As Object, e As EventArgs) Handles Button_Filtruj_Surowce.Click
         'FILTR z TextBox_Surowce_Filtruj.text
         Wczytaj_Dane_Surowce()
     End Sub
@@ -170,25 +170,24 @@ Partial Public Class Form1
         If DGV_UZ.SelectedRows.Count > 0 Then
             ' The selected service row's Tag must hold, at index 0, the DataRow array of its
             ' components.
-            Dim ZazaznaczoneRows() As DataRow = DGV_UZ.SelectedRows(0).Tag(0)
+            Dim ZaznaczoneRows() As DataRow = DGV_UZ.SelectedRows(0).Tag(0)
 
-            If ZazaznaczoneRows.Length > 0 Then
-                DT2 = ZazaznaczoneRows.CopyToDataTable
+            If ZaznaczoneRows.Length > 0 Then
+                DT2 = ZaznaczoneRows.CopyToDataTable
                 DGV_Surowce.DataSource = DT2
             End If
 
             If TextBox_Surowce_Filtruj.Text.Trim <> "" Then
-                Dim dt3 As DataTable = DT2
                 ' Apostrophes are doubled so the text stays a literal inside the DataTable.Select
                 ' expression.
                 Dim Elem As String = TextBox_Surowce_Filtruj.Text.Trim.Replace("'", "''")
-                Dim Znalezione() As DataRow = dt3.Select(" Receptura like  '%" & Elem & "%' or Twr_Kod like '%" & Elem & "%' or Twr_EAN like '%" & Elem & "%' or Twr_Nazwa like '%" & Elem & "%' or Mag_Symbol like '%" & Elem & "%' ")
+                Dim Znalezione() As DataRow = DT2.Select(" Receptura like  '%" & Elem & "%' or Twr_Kod like '%" & Elem & "%' or Twr_EAN like '%" & Elem & "%' or Twr_Nazwa like '%" & Elem & "%' or Mag_Symbol like '%" & Elem & "%' ")
                 If Znalezione.Length > 0 Then
                     ' CopyToDataTable throws when given no rows, so an empty match falls back to
                     ' an empty clone with the same columns.
                     DT2 = Znalezione.CopyToDataTable
                 Else
-                    DT2 = dt3.Clone
+                    DT2 = DT2.Clone
                 End If
             End If
 
