@@ -5,7 +5,6 @@ Imports System.Runtime.InteropServices
 
 
 Partial Public Class Form1
-    Inherits Form_Pusta
 
 
     Private Sub DGV_Wyroby_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV_Wyroby.CellEndEdit

@@ -1,7 +1,6 @@
 Imports JK_Bibliotekax_4
 Imports JK_Bibliotekax_4.JK_Rejestry
 Partial Public Class Form1
-    Inherits JK_Bibliotekax_4.Form_Pusta
 
     Private Sub Button_Generuj_Click(sender As Object, e As EventArgs) Handles Button_Generuj.Click
 

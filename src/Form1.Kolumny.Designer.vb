@@ -3,7 +3,6 @@ Imports ADODB
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form1
-    Inherits JK_Bibliotekax_4.Form_Pusta
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -1,5 +1,4 @@
 Partial Class Form1
-    Inherits JK_Bibliotekax_4.Form_Pusta
 
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents RadioButton_UZ_BrakProduktuNaDzien As System.Windows.Forms.RadioButton

@@ -6,7 +6,6 @@ Imports JK_Bibliotekax_4.Module_JK_Funkcje
 Imports JK_Bibliotekax_4.JK_Rejestry
 Imports JK_Bibliotekax_4.Form_Komunikat_Module
 Partial Public Class Form1
-    Inherits JK_Bibliotekax_4.Form_Pusta
 
 #Region "Wczytywanie danych"
     Private Sub Wczytaj_Dane_Wyroby()

@@ -1,7 +1,6 @@
 Imports JK_Bibliotekax_4
 
 Partial Public Class Form1
-  Inherits JK_Bibliotekax_4.Form_Pusta
 
 #Region "Events"
 

@@ -7,7 +7,6 @@ Imports JK_Bibliotekax_4.Form_Komunikat_Module
 Imports JK_Bibliotekax_4.JK_Module1
 
 Partial Public Class Form1
-    Inherits JK_Bibliotekax_4.Form_Pusta
 
     Private _load As Boolean = True
     Private GenerujDokumenty_BLAD As Boolean = False
